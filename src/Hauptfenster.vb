@@ -18,6 +18,8 @@ Public Class Hauptfenster
     Public Sub connect()
         Dim MySQL_Database As String = "SSMDB2"
         Dim MySQL_Host As String = "192.168.10.200"
+        ' The settings file may name another server; the address above stays the default.
+        If INI.ReadIni("MySQL", "Host") <> "" Then MySQL_Host = INI.ReadIni("MySQL", "Host")
         Dim MySQL_Username As String = "meyton"
         Dim MySQL_Passwort As String = "<PASSWORD>"
         If Not ssmdb2 Is Nothing Then ssmdb2.Close()

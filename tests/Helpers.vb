@@ -1,0 +1,101 @@
+Imports System.IO
+Imports MySql.Data.MySqlClient
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: the program folder of the test process, the database stand-in, test pictures and
+''' answers to modal dialogs. Rows get ScheibenID 90000 and up; Cleanup removes them and every file that a test
+''' left in the program folder.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    ' The program folder is Application.StartupPath: in a test run, the folder of the test host.
+    Protected Shared ReadOnly ProgramFolder As String = Application.StartupPath
+    Private ReadOnly before As String()
+
+    Protected Sub New()
+        before = Directory.GetFiles(ProgramFolder)
+        Directory.SetCurrentDirectory(ProgramFolder)
+        ' The settings file and the placeholder picture as they ship.
+        For Each name In {"FunShoot.ini", "blank.png"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), Path.Combine(ProgramFolder, name), True)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        Sql("DELETE FROM Treffer WHERE ScheibenID >= 90000")
+        Sql("DELETE FROM Scheiben WHERE ScheibenID >= 90000")
+        For Each name In Directory.GetFiles(ProgramFolder).Except(before)
+            File.Delete(name)
+        Next
+    End Sub
+
+    ''' <summary>The main window as the program starts it: its default instance, shown and loaded.</summary>
+    Protected Shared Function MainWindow() As Fun_Shoot.Hauptfenster
+        Dim h = Fun_Shoot.My.MyProject.Forms.Hauptfenster
+        h.Show()
+        Application.DoEvents()
+        Return h
+    End Function
+
+    Protected Shared Sub Sql(text As String, ParamArray values() As Object)
+        Using c As New MySqlConnection("server=127.0.0.1; user id=meyton; password=<PASSWORD>; database=SSMDB2")
+            c.Open()
+            Using cmd As New MySqlCommand(text, c)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>A target on a lane with its hits (x, y pairs in 1/100 mm), one second apart, the last newest.</summary>
+    Protected Shared Sub AddTarget(id As Integer, lane As Integer, time As Date, ParamArray xy() As Integer)
+        Sql("INSERT INTO Scheiben VALUES (@p0, @p1, @p2, 'Vorname', 'LG', @p3)", id, lane, "Name" & id, time)
+        For i = 0 To xy.Length - 1 Step 2
+            Sql("INSERT INTO Treffer VALUES (@p0, @p1, @p2, @p3)", id, xy(i), xy(i + 1), time.AddSeconds(i \ 2 + 1))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A 500 x 500 scoring picture in the program folder, its left half in the first colour and its right half in
+    ''' the second, with the table of points if any are given.
+    ''' </summary>
+    Protected Shared Sub MakePicture(name As String, left As Color, right As Color, Optional table As String = Nothing)
+        Using b As New Bitmap(500, 500), g = Graphics.FromImage(b)
+            g.FillRectangle(New SolidBrush(left), 0, 0, 250, 500)
+            g.FillRectangle(New SolidBrush(right), 250, 0, 250, 500)
+            b.Save(Path.Combine(ProgramFolder, name))
+        End Using
+        If table IsNot Nothing Then File.WriteAllText(Path.Combine(ProgramFolder, name & ".ini"), "[Colors]" & vbLf & table & vbLf)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next modal dialogs in turn: puts each answer into the dialog's text or file-name box (none for
+    ''' Nothing) and presses OK or Open. Returns the titles of the dialogs answered.
+    ''' </summary>
+    Protected Shared Function Answer(ParamArray answers() As String) As List(Of String)
+        Dim titles As New List(Of String)
+        Dim done As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso Not done.Contains(x))
+                If f Is Nothing Then Return
+                done.Add(f)
+                titles.Add(f.Text)
+                Dim box = f.Controls.Cast(Of Control).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox)
+                If answers(titles.Count - 1) IsNot Nothing Then box.Text = answers(titles.Count - 1)
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK" OrElse b.Text = "Open").PerformClick()
+                If titles.Count = answers.Length Then t.Dispose()
+            End Sub
+        t.Start()
+        Return titles
+    End Function
+End Class
