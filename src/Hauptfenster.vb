@@ -93,6 +93,7 @@ Public Class Hauptfenster
         Bild.Image = Image.FromFile(INI.ReadIni("Files", "ABild" + Filebox.Text))
         bgBild.Image = Image.FromFile(INI.ReadIni("Files", "WBild" + Filebox.Text))
         iniFile = INI.ReadIni("Files", "WBild" + Filebox.Text) + ".ini"
+        colorHash.Clear()
 
         ' A path without a drive colon is taken as relative to the program folder.
         If InStr(iniFile, ":") = 0 Then

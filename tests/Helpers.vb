@@ -78,10 +78,11 @@ Public MustInherit Class ProgramTest
 
     ''' <summary>
     ''' Answers the next modal dialogs in turn: puts each answer into the dialog's text or file-name box (none for
-    ''' Nothing) and presses OK or Open. Returns the titles of the dialogs answered.
+    ''' Nothing) and presses OK or Open. Returns what each dialog said: a message box its message, another
+    ''' dialog its first label.
     ''' </summary>
     Protected Shared Function Answer(ParamArray answers() As String) As List(Of String)
-        Dim titles As New List(Of String)
+        Dim said As New List(Of String)
         Dim done As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick,
@@ -89,13 +90,14 @@ Public MustInherit Class ProgramTest
                 Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso Not done.Contains(x))
                 If f Is Nothing Then Return
                 done.Add(f)
-                titles.Add(f.Text)
+                Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                said.Add(If(message IsNot Nothing, message.GetValue(f), f.Controls.OfType(Of Label).First().Text))
                 Dim box = f.Controls.Cast(Of Control).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox)
-                If answers(titles.Count - 1) IsNot Nothing Then box.Text = answers(titles.Count - 1)
+                If answers(said.Count - 1) IsNot Nothing Then box.Text = answers(said.Count - 1)
                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK" OrElse b.Text = "Open").PerformClick()
-                If titles.Count = answers.Length Then t.Dispose()
+                If said.Count = answers.Length Then t.Dispose()
             End Sub
         t.Start()
-        Return titles
+        Return said
     End Function
 End Class
