@@ -84,7 +84,8 @@ Public MustInherit Class ProgramTest
     Protected Shared Function Answer(ParamArray answers() As String) As List(Of String)
         Dim said As New List(Of String)
         Dim done As New HashSet(Of Form)
-        Dim t As New Timer With {.Interval = 50}
+        ' A file dialog closed sooner after it opens can hang in Mono's thumbnail thread.
+        Dim t As New Timer With {.Interval = 1000}
         AddHandler t.Tick,
             Sub()
                 Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso Not done.Contains(x))
@@ -92,7 +93,8 @@ Public MustInherit Class ProgramTest
                 done.Add(f)
                 Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 said.Add(If(message IsNot Nothing, message.GetValue(f), f.Controls.OfType(Of Label).First().Text))
-                Dim box = f.Controls.Cast(Of Control).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox)
+                Dim box = f.Controls.Cast(Of Control).FirstOrDefault(
+                    Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
                 If answers(said.Count - 1) IsNot Nothing Then box.Text = answers(said.Count - 1)
                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK" OrElse b.Text = "Open").PerformClick()
                 If said.Count = answers.Length Then t.Dispose()
