@@ -56,14 +56,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub HitOffThePictureScoresNothing()
-        AddTarget(90003, 8, Time, 6000, 0)
+    Public Sub HitsAtAndOffTheEdge()
+        ' The newer hit lies 5 px inside the right edge, so part of its rim is off the picture; the older one is off.
+        MakePicture("score.png", Color.Red, Color.Blue, "ff0000=3" & vbLf & "0000ff=5")
+        INI.WriteIni("Files", "WBild1", "score.png")
+        AddTarget(90003, 8, Time, 6000, 0, 4900, 0)
         Dim h = MainWindow()
         h.Standauswahl.SelectedIndex = 7
+        h.AnzSchuss.SelectedIndex = 1
+        h.Radio_Best.Checked = True
         h.Einlesen.PerformClick()
         Assert.Equal("Schuss ausserhalb Bereich", h.Status_Label.Text)
         Assert.Equal(0, h.Shootpoint)
-        Assert.Equal("", h.txt_Center.Text)
+        Assert.Equal({" 5", " 5"}, {h.txt_Center.Text, h.txt_Center_sum.Text})
     End Sub
 
     <Fact>
