@@ -32,6 +32,6 @@ Public Module Definitions
     ''' Colour key of the colour tables: the RGB part (last six hex digits) of Color.Name.
     ''' </summary>
     Public Function Color_cut(ByVal name As String) As String
-        Return Right(name.PadLeft(8, "0"c), 6)
+        Color_cut = Right(name.PadLeft(8, "0"c), 6)
     End Function
 End Module

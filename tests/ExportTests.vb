@@ -5,11 +5,8 @@ Imports Fun_Shoot
 Public Class ExportTests
     Inherits ProgramTest
 
-    ''' <summary>The export window as the program opens it: from the main window's menu.</summary>
     Private Shared Function ExportWindow() As Export
-        MainWindow().ExportToolStripMenuItem.PerformClick()
-        Application.DoEvents()
-        Return Fun_Shoot.My.MyProject.Forms.Export
+        Return OpenFromMenu(Of Export)(Function(h) h.ExportToolStripMenuItem)
     End Function
 
     <Fact>
@@ -48,8 +45,7 @@ Public Class ExportTests
 
     <Fact>
     Public Sub ExportWritesTheScoresOfThePeriodsTargetsOnTheLanes()
-        MakePicture("score.png", Color.Red, Color.Blue, "ff0000=3" & vbLf & "0000ff=5")
-        INI.WriteIni("Files", "WBild1", "score.png")
+        UseScoringPicture()
         Dim day As New Date(2026, 3, 2)
         AddTarget(90020, 1, day.AddHours(10), 2000, 0, -100, 0)
         AddTarget(90021, 2, day.AddHours(11), -2000, 0)

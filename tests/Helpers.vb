@@ -43,6 +43,13 @@ Public MustInherit Class ProgramTest
         Return h
     End Function
 
+    ''' <summary>Clicks an item of the main window's menu and returns the window that it opened.</summary>
+    Protected Shared Function OpenFromMenu(Of T As Form)(item As Func(Of Fun_Shoot.Hauptfenster, ToolStripMenuItem)) As T
+        item(MainWindow()).PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T).Single()
+    End Function
+
     Protected Shared Sub Sql(text As String, ParamArray values() As Object)
         Using c As New MySqlConnection("server=127.0.0.1; user id=meyton; password=<PASSWORD>; database=SSMDB2")
             c.Open()
@@ -74,6 +81,12 @@ Public MustInherit Class ProgramTest
             b.Save(Path.Combine(ProgramFolder, name))
         End Using
         If table IsNot Nothing Then File.WriteAllText(Path.Combine(ProgramFolder, name & ".ini"), "[Colors]" & vbLf & table & vbLf)
+    End Sub
+
+    ''' <summary>Row 1 scores with score.png: red (3 points) left of the middle, blue (5) right of it.</summary>
+    Protected Shared Sub UseScoringPicture()
+        MakePicture("score.png", Color.Red, Color.Blue, "ff0000=3" & vbLf & "0000ff=5")
+        Fun_Shoot.INI.WriteIni("Files", "WBild1", "score.png")
     End Sub
 
     ''' <summary>

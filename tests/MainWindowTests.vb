@@ -6,16 +6,19 @@ Public Class MainWindowTests
     Private Shared ReadOnly Time As New Date(2026, 3, 1, 10, 0, 0)
 
     ''' <summary>
-    ''' Scoring picture of row 1: red (3 points) left of the middle, blue (5) right of it. Lane 7 holds an older target
-    ''' and a newer one whose hits lie at x = +100 px and, newest, at x = -5 px, where the rim of the mark reaches blue.
+    ''' Row 1 scores with score.png. Lane 7 holds an older target and a newer one whose hits lie at x = +100 px and, newest, at x = -5 px, where the rim of the mark reaches blue.
     ''' </summary>
-    Private Function ReadLane7(mode As String, Optional back As Integer = 1) As Hauptfenster
-        MakePicture("score.png", Color.Red, Color.Blue, "ff0000=3" & vbLf & "0000ff=5")
-        INI.WriteIni("Files", "WBild1", "score.png")
+    Private Shared Function ReadLane7(mode As String, Optional back As Integer = 1) As Hauptfenster
+        UseScoringPicture()
         AddTarget(90001, 7, Time, -2000, 0)
         AddTarget(90002, 7, Time.AddHours(1), 2000, 0, -100, 0)
+        Return Einlesen(7, mode, back)
+    End Function
+
+    ''' <summary>Reads the last two hits of a lane's target in a scoring mode.</summary>
+    Private Shared Function Einlesen(lane As Integer, mode As String, Optional back As Integer = 1) As Hauptfenster
         Dim h = MainWindow()
-        h.Standauswahl.SelectedIndex = 6
+        h.Standauswahl.SelectedIndex = lane - 1
         h.Sauswahl.SelectedIndex = back - 1
         h.AnzSchuss.SelectedIndex = 1
         CType(h.Controls("Radio_" & mode), RadioButton).Checked = True
@@ -58,14 +61,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub HitsAtAndOffTheEdge()
         ' The newer hit lies 5 px inside the right edge, so part of its rim is off the picture; the older one is off.
-        MakePicture("score.png", Color.Red, Color.Blue, "ff0000=3" & vbLf & "0000ff=5")
-        INI.WriteIni("Files", "WBild1", "score.png")
+        UseScoringPicture()
         AddTarget(90003, 8, Time, 6000, 0, 4900, 0)
-        Dim h = MainWindow()
-        h.Standauswahl.SelectedIndex = 7
-        h.AnzSchuss.SelectedIndex = 1
-        h.Radio_Best.Checked = True
-        h.Einlesen.PerformClick()
+        Dim h = Einlesen(8, "Best")
         Assert.Equal("Schuss ausserhalb Bereich", h.Status_Label.Text)
         Assert.Equal(0, h.Shootpoint)
         Assert.Equal({" 5", " 5"}, {h.txt_Center.Text, h.txt_Center_sum.Text})

@@ -4,11 +4,8 @@ Imports Fun_Shoot
 Public Class SettingsTests
     Inherits ProgramTest
 
-    ''' <summary>The settings window as the program opens it: from the main window's menu.</summary>
     Private Shared Function SettingsWindow() As Einstellungen
-        MainWindow().EinstellungToolStripMenuItem.PerformClick()
-        Application.DoEvents()
-        Return Fun_Shoot.My.MyProject.Forms.Einstellungen
+        Return OpenFromMenu(Of Einstellungen)(Function(h) h.EinstellungToolStripMenuItem)
     End Function
 
     <Fact>
