@@ -5,7 +5,7 @@ Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' What the tests share: the program folder of the test process, the database stand-in, test pictures and
-''' answers to modal dialogs. Rows get ScheibenID 90000 and up; Cleanup removes them and every file that a test
+''' answers to modal dialogs. Rows get ScheibenID 90000 and up; Dispose removes them and every file that a test
 ''' left in the program folder.
 ''' </summary>
 Public MustInherit Class ProgramTest
