@@ -83,6 +83,7 @@ Public Class Analyse
     End Sub
 
     Public Sub p_load()
+        colorHash.Clear()
         W_Bild.Image = Image.FromFile(wFile)
         W_Bild.Refresh()
     End Sub

@@ -94,4 +94,23 @@ Public Class SettingsTests
         h.Einlesen.PerformClick()
         Assert.Equal("10+5+0", h.txt_Center.Text)
     End Sub
+
+    <Fact>
+    Public Sub ASecondScoringPictureInTheOpenAnalysisGetsItsOwnTable()
+        MakePicture("erste.png", Color.Lime, Color.Yellow)
+        MakePicture("zweite.png", Color.Lime, Color.Yellow)
+        INI.WriteIni("Files", "WBild1", "erste.png")
+        INI.WriteIni("Files", "WBild2", "zweite.png")
+        Dim s = SettingsWindow()
+        Dim a = Fun_Shoot.My.MyProject.Forms.Analyse
+        s.KEB1.PerformClick()
+        a.TXT_Step.Text = "10"
+        Answer("1", "2", Nothing)
+        a.B_Start.PerformClick()
+        s.KEB2.PerformClick()
+        Dim said = Answer("3", "4", Nothing)
+        a.B_Start.PerformClick()
+        Assert.Equal({"neue Farbe 00ff00 gefunden", "neue Farbe ffff00 gefunden", "Analyse abgeschlossen"}, said)
+        Assert.Equal({"3", "4"}, {"00ff00", "ffff00"}.Select(Function(c) BINI.ReadIni("zweite.png.ini", "Colors", c)))
+    End Sub
 End Class
