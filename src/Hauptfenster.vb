@@ -90,8 +90,14 @@ Public Class Hauptfenster
     End Sub
 
     Private Sub Filebox_SelectedValueChanged(sender As Object, e As EventArgs) Handles Filebox.SelectedValueChanged
+        Dim old_Bild As Image = Bild.Image
+        Dim old_bgBild As Image = bgBild.Image
         Bild.Image = Image.FromFile(INI.ReadIni("Files", "ABild" + Filebox.Text))
         bgBild.Image = Image.FromFile(INI.ReadIni("Files", "WBild" + Filebox.Text))
+        ' The previous row's images are released once both new ones are loaded, so their files
+        ' are no longer held.
+        If old_Bild IsNot Nothing Then old_Bild.Dispose()
+        If old_bgBild IsNot Nothing Then old_bgBild.Dispose()
         iniFile = INI.ReadIni("Files", "WBild" + Filebox.Text) + ".ini"
         colorHash.Clear()
 
@@ -254,7 +260,9 @@ Public Class Hauptfenster
         c_y = Bild.Height / 2 - y
         Status_Label.Text = ""
 
-        If (c_x < 1) Or (c_x > Bild.Width) Or (c_y < 1) Or (c_y > Bild.Height) Then
+        ' GetPixel takes x up to Width - 1 and y up to Height - 1, so a centre on Width or Height
+        ' is outside.
+        If (c_x < 1) Or (c_x >= Bild.Width) Or (c_y < 1) Or (c_y >= Bild.Height) Then
             Status_Label.Text = "Schuss ausserhalb Bereich"
             Shootpoint = 0
             Exit Sub
@@ -323,6 +331,10 @@ Public Class Hauptfenster
         grPix = Bild.CreateGraphics()
         grPix.FillEllipse(brush, x_korr, y_korr, Durchmesser, Durchmesser)
         grPix.DrawEllipse(aPen, x_korr, y_korr, Durchmesser, Durchmesser)
+        grPix.Dispose()
+        brush.Dispose()
+        aPen.Dispose()
+        bpen.Dispose()
 
     End Sub
 
@@ -333,96 +345,98 @@ Public Class Hauptfenster
         ssmdb2.Open()
 
 
-        Dim selectQuery As String = "SELECT Nachname, Vorname, Disziplin, ScheibenID FROM Scheiben WHERE StandNr = @StandNr ORDER BY Zeitstempel DESC LIMIT @Limit;"
+        ' Whatever fails below, the connection is closed again, so the next read can open it.
+        Try
+            Dim selectQuery As String = "SELECT Nachname, Vorname, Disziplin, ScheibenID FROM Scheiben WHERE StandNr = @StandNr ORDER BY Zeitstempel DESC LIMIT @Limit;"
 
-        Dim myDataReader As MySqlDataReader
+            Dim myDataReader As MySqlDataReader
 
-        Dim msAdapter As New MySqlDataAdapter()
-        Dim myCmd As New MySqlCommand()
-        myCmd.CommandText = selectQuery
-        myCmd.Connection = ssmdb2
-        ' Item index 0 is "Stand 1", so the lane number is the index plus one.
-        myCmd.Parameters.AddWithValue("@StandNr", Standauswahl.SelectedIndex + 1)
-        myCmd.Parameters.AddWithValue("@Limit", CInt(Val(Sauswahl.Text)))
-        msAdapter.SelectCommand = myCmd
-
-
-        myDataReader = myCmd.ExecuteReader
-        ' The rows come newest first and every pass overwrites the result, so the last row read
-        ' wins. With Sauswahl at 3 this picks the third newest target on the lane. With no rows,
-        ' tmp_last_int stays 0.
-        While myDataReader.Read
-            L_Name.Text = myDataReader(0).ToString & "," & myDataReader(1).ToString & "," & myDataReader(2).ToString
-            tmp_last_int = myDataReader(3).ToString
-        End While
-
-        myDataReader.Close()
-
-        selectQuery = "SELECT Zeitstempel FROM Treffer WHERE ScheibenID = @ScheibenID ORDER BY Zeitstempel DESC LIMIT 1;"
-        myCmd.CommandText = selectQuery
-        myCmd.Parameters.Clear()
-        myCmd.Parameters.AddWithValue("@ScheibenID", tmp_last_int)
-        msAdapter.SelectCommand = myCmd
-
-
-        myDataReader = myCmd.ExecuteReader
-        myDataReader.Read()
-        ' Last_Shoot holds the newest hit time already shown. An unchanged time skips the redraw,
-        ' so a timer tick with no new shot keeps the display as it is. The radio handlers set it
-        ' to Nothing (Date.MinValue) so that the next read always redraws under the new scoring
-        ' mode.
-        If myDataReader(0) = Last_Shoot Then
-            LastRead_label.Text = "Zeit letzer Schuss: " & Last_Shoot.ToString & " (no refresh)"
-            refresh_Bild = False
-        Else
-            Last_Shoot = myDataReader(0)
-            LastRead_label.Text = "Zeit letzer Schuss: " & Last_Shoot.ToString
-            refresh_Bild = True
-        End If
-
-        myDataReader.Close()
-
-        If refresh_Bild Then
-
-            txt_Center_sum.Text = ""
-            txt_Center.Text = ""
-
-            ' Hits are drawn through CreateGraphics and are not kept by the PictureBox. This
-            ' repaint erases the previous set, so it must come before the draw_shoot calls.
-            Bild.Refresh()
-
-            selectQuery = "SELECT x,y FROM Treffer WHERE ScheibenID = @ScheibenID ORDER BY Zeitstempel DESC LIMIT @Limit ;"
-
+            Dim msAdapter As New MySqlDataAdapter()
+            Dim myCmd As New MySqlCommand()
             myCmd.CommandText = selectQuery
-            ' @ScheibenID is still bound from the previous query and only @Limit is added here.
-            ' Clearing the parameters before this line would drop the target id.
-            myCmd.Parameters.AddWithValue("@Limit", CInt(Val(AnzSchuss.Text)))
+            myCmd.Connection = ssmdb2
+            ' Item index 0 is "Stand 1", so the lane number is the index plus one.
+            myCmd.Parameters.AddWithValue("@StandNr", Standauswahl.SelectedIndex + 1)
+            myCmd.Parameters.AddWithValue("@Limit", CInt(Val(Sauswahl.Text)))
             msAdapter.SelectCommand = myCmd
 
+
             myDataReader = myCmd.ExecuteReader
+            ' The rows come newest first and every pass overwrites the result, so the last row read
+            ' wins. With Sauswahl at 3 this picks the third newest target on the lane. With no rows,
+            ' tmp_last_int stays 0 and the name is cleared.
             While myDataReader.Read
-
-                ' Database coordinates are scaled by drawfactor before being used as pixel
-                ' offsets. The same scaled values feed both drawing and scoring.
-                draw_shoot(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
-
-                If Radio_Center.Checked Then
-                    get_center(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
-
-
-                ElseIf Radio_Best.Checked Then
-                    get_best(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
-
-                ElseIf Radio_all.Checked Then
-                    get_all(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
-
-                End If
+                L_Name.Text = myDataReader(0).ToString & "," & myDataReader(1).ToString & "," & myDataReader(2).ToString
+                tmp_last_int = myDataReader(3).ToString
             End While
+            If Not myDataReader.HasRows Then L_Name.Text = ""
 
-        End If
+            myDataReader.Close()
+
+            selectQuery = "SELECT Zeitstempel FROM Treffer WHERE ScheibenID = @ScheibenID ORDER BY Zeitstempel DESC LIMIT 1;"
+            myCmd.CommandText = selectQuery
+            myCmd.Parameters.Clear()
+            myCmd.Parameters.AddWithValue("@ScheibenID", tmp_last_int)
+            msAdapter.SelectCommand = myCmd
 
 
-        ssmdb2.Close()
+            myDataReader = myCmd.ExecuteReader
+            ' Last_Shoot holds the newest hit time already shown. An unchanged time skips the redraw,
+            ' so a timer tick with no new shot keeps the display as it is. The radio handlers set it
+            ' to Nothing (Date.MinValue) so that the next read always redraws under the new scoring
+            ' mode. A target without hits gives no row and is always redrawn, empty.
+            If myDataReader.Read() AndAlso myDataReader(0) = Last_Shoot Then
+                LastRead_label.Text = "Zeit letzer Schuss: " & Last_Shoot.ToString & " (no refresh)"
+                refresh_Bild = False
+            Else
+                Last_Shoot = If(myDataReader.HasRows, myDataReader(0), Nothing)
+                LastRead_label.Text = "Zeit letzer Schuss: " & Last_Shoot.ToString
+                refresh_Bild = True
+            End If
+
+            myDataReader.Close()
+
+            If refresh_Bild Then
+
+                txt_Center_sum.Text = ""
+                txt_Center.Text = ""
+
+                ' Hits are drawn through CreateGraphics and are not kept by the PictureBox. This
+                ' repaint erases the previous set, so it must come before the draw_shoot calls.
+                Bild.Refresh()
+
+                selectQuery = "SELECT x,y FROM Treffer WHERE ScheibenID = @ScheibenID ORDER BY Zeitstempel DESC LIMIT @Limit ;"
+
+                myCmd.CommandText = selectQuery
+                ' @ScheibenID is still bound from the previous query and only @Limit is added here.
+                ' Clearing the parameters before this line would drop the target id.
+                myCmd.Parameters.AddWithValue("@Limit", CInt(Val(AnzSchuss.Text)))
+                msAdapter.SelectCommand = myCmd
+
+                myDataReader = myCmd.ExecuteReader
+                While myDataReader.Read
+
+                    ' Database coordinates are scaled by drawfactor before being used as pixel
+                    ' offsets. The same scaled values feed both drawing and scoring.
+                    draw_shoot(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
+
+                    If Radio_Center.Checked Then
+                        get_center(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
+
+
+                    ElseIf Radio_Best.Checked Then
+                        get_best(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
+
+                    ElseIf Radio_all.Checked Then
+                        get_all(myDataReader(0).ToString * drawfactor, myDataReader(1).ToString * drawfactor)
+
+                    End If
+                End While
+
+            End If
+        Finally
+            ssmdb2.Close()
+        End Try
 
     End Sub
 

@@ -71,13 +71,13 @@ Public MustInherit Class ProgramTest
     End Sub
 
     ''' <summary>
-    ''' A 500 x 500 scoring picture in the program folder, its left half in the first colour and its right half in
-    ''' the second, with the table of points if any are given.
+    ''' A scoring picture in the program folder, 500 x 500 unless another size is given, its left half in the first
+    ''' colour and its right half in the second, with the table of points if any are given.
     ''' </summary>
-    Protected Shared Sub MakePicture(name As String, left As Color, right As Color, Optional table As String = Nothing)
-        Using b As New Bitmap(500, 500), g = Graphics.FromImage(b)
-            g.FillRectangle(New SolidBrush(left), 0, 0, 250, 500)
-            g.FillRectangle(New SolidBrush(right), 250, 0, 250, 500)
+    Protected Shared Sub MakePicture(name As String, left As Color, right As Color, Optional table As String = Nothing, Optional size As Integer = 500)
+        Using b As New Bitmap(size, size), g = Graphics.FromImage(b)
+            g.FillRectangle(New SolidBrush(left), 0, 0, size \ 2, size)
+            g.FillRectangle(New SolidBrush(right), size \ 2, 0, size - size \ 2, size)
             b.Save(Path.Combine(ProgramFolder, name))
         End Using
         If table IsNot Nothing Then File.WriteAllText(Path.Combine(ProgramFolder, name & ".ini"), "[Colors]" & vbLf & table & vbLf)

@@ -67,6 +67,41 @@ Public Class MainWindowTests
         Assert.Equal("Schuss ausserhalb Bereich", h.Status_Label.Text)
         Assert.Equal(0, h.Shootpoint)
         Assert.Equal({" 5", " 5"}, {h.txt_Center.Text, h.txt_Center_sum.Text})
+        ' A hit on the first pixel past the right edge has no colour under its centre.
+        AddTarget(90004, 9, Time, 5000, 0)
+        Einlesen(9, "Center")
+        Assert.Equal("Schuss ausserhalb Bereich", h.Status_Label.Text)
+        Assert.Equal("", h.txt_Center.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ATargetWithoutHitsAndALaneWithoutTargetsShowNothing()
+        Dim h = ReadLane7("Center")
+        AddTarget(90005, 9, Time)
+        Einlesen(9, "Center")
+        Assert.Equal({"Name90005,Vorname,LG", "", ""}, {h.L_Name.Text, h.txt_Center.Text, h.txt_Center_sum.Text})
+        Einlesen(10, "Center")
+        Assert.Equal("", h.L_Name.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedReadLeavesTheDatabaseFreeForTheNext()
+        ' Row 1's scoring picture is smaller than the box, so the hit right of it cannot be scored; row 2's fits.
+        MakePicture("klein.png", Color.Red, Color.Blue, size:=100)
+        MakePicture("score.png", Color.Red, Color.Blue, "ff0000=3" & vbLf & "0000ff=5")
+        INI.WriteIni("Files", "WBild1", "klein.png")
+        INI.WriteIni("Files", "ABild2", "blank.png")
+        INI.WriteIni("Files", "WBild2", "score.png")
+        AddTarget(90006, 7, Time, 2000, 0)
+        Try
+            Einlesen(7, "Center")
+        Catch
+        End Try
+        Dim h = MainWindow()
+        h.Filebox.SelectedIndex = 1
+        h.Radio_Best.Checked = True
+        h.Einlesen.PerformClick()
+        Assert.Equal(" 5", h.txt_Center.Text)
     End Sub
 
     <Fact>
