@@ -9,7 +9,7 @@ Public Class Export
 
     Private Sub Export_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DateTimeStart.Value = DateTime.Now.Date
-        ' Set to 23:59, which with the forced 59 seconds covers the whole day.
+        ' Set to 23:59, whose whole minute the export takes in, so it covers the whole day.
         DateTimeEnd.Value = DateAdd("n", 59, DateAdd("h", 23, DateTime.Now.Date))
     End Sub
 
@@ -24,99 +24,104 @@ Public Class Export
         Dim Center As Integer
         Dim Best As Integer
         Dim All As Integer
-        Dim dr_Treffer As MySqlDataReader
+        Dim dr_Treffer As MySqlDataReader = Nothing
         Dim da_Treffer As New MySqlDataAdapter
         Dim cmd_Treffer As New MySqlCommand
 
-        If (Val(Stand_von_txt.Text) < 1) Then
-            Stand_von_txt.Text = 1
-        End If
+        ' Whatever fails below, the export file and the connection are closed again, so the next
+        ' export can open them.
+        Try
+            If (Val(Stand_von_txt.Text) < 1) Then
+                Stand_von_txt.Text = 1
+            End If
 
-        If (Val(Stand_bis_txt.Text) < Val(Stand_von_txt.Text)) Then
-            Stand_bis_txt.Text = Stand_von_txt.Text
-        End If
+            If (Val(Stand_bis_txt.Text) < Val(Stand_von_txt.Text)) Then
+                Stand_bis_txt.Text = Stand_von_txt.Text
+            End If
 
-        Dim get_sql = "SELECT Nachname, Vorname, Disziplin, ScheibenID, Zeitstempel, StandNr FROM Scheiben WHERE StandNr >= @StandVon AND StandNr <= @StandBis AND Zeitstempel > @Start AND Zeitstempel < @Ende order by Zeitstempel DESC LIMIT @MaxScheiben;"
+            Dim get_sql = "SELECT Nachname, Vorname, Disziplin, ScheibenID, Zeitstempel, StandNr FROM Scheiben WHERE StandNr >= @StandVon AND StandNr <= @StandBis AND Zeitstempel > @Start AND Zeitstempel < @Ende order by Zeitstempel DESC LIMIT @MaxScheiben;"
 
-        cmd_Scheiben.CommandText = get_sql
-        cmd_Scheiben.Parameters.AddWithValue("@StandVon", Val(Stand_von_txt.Text))
-        cmd_Scheiben.Parameters.AddWithValue("@StandBis", Val(Stand_bis_txt.Text))
-        cmd_Scheiben.Parameters.AddWithValue("@Start", Format(DateTimeStart.Value, "yyyy-MM-dd HH:mm:ss"))
-        ' The query compares with a strict "<", so the end second is forced to 59. A picked end of
-        ' 23:59 becomes 23:59:59, which still leaves out rows stamped exactly 23:59:59.
-        cmd_Scheiben.Parameters.AddWithValue("@Ende", Format(DateTimeEnd.Value, "yyyy-MM-dd HH:mm:59"))
-        cmd_Scheiben.Parameters.AddWithValue("@MaxScheiben", CInt(Val(Max_Scheiben_txt.Text)))
-        cmd_Scheiben.Connection = Hauptfenster.ssmdb2
+            cmd_Scheiben.CommandText = get_sql
+            cmd_Scheiben.Parameters.AddWithValue("@StandVon", Val(Stand_von_txt.Text))
+            cmd_Scheiben.Parameters.AddWithValue("@StandBis", Val(Stand_bis_txt.Text))
+            cmd_Scheiben.Parameters.AddWithValue("@Start", Format(DateTimeStart.Value, "yyyy-MM-dd HH:mm:ss"))
+            ' The query compares with a strict "<", so it gets the start of the minute after the picked
+            ' end. A picked end of 23:59 becomes the next day's 00:00:00, which takes in 23:59:59.
+            cmd_Scheiben.Parameters.AddWithValue("@Ende", Format(DateAdd("n", 1, DateTimeEnd.Value), "yyyy-MM-dd HH:mm:00"))
+            cmd_Scheiben.Parameters.AddWithValue("@MaxScheiben", CInt(Val(Max_Scheiben_txt.Text)))
+            cmd_Scheiben.Connection = Hauptfenster.ssmdb2
 
-        da_Scheiben.SelectCommand = cmd_Scheiben
-        Dim dr_Scheiben = cmd_Scheiben.ExecuteReader
+            da_Scheiben.SelectCommand = cmd_Scheiben
+            Dim dr_Scheiben = cmd_Scheiben.ExecuteReader
 
-        Hauptfenster.txt_Center_sum.Text = ""
-        Hauptfenster.txt_Center.Text = ""
+            Hauptfenster.txt_Center_sum.Text = ""
+            Hauptfenster.txt_Center.Text = ""
 
-        ' The culture's list separator is used, so the columns split in a spreadsheet that runs
-        ' under the same regional settings.
-        sChar = CultureInfo.CurrentCulture.TextInfo.ListSeparator
+            ' The culture's list separator is used, so the columns split in a spreadsheet that runs
+            ' under the same regional settings.
+            sChar = CultureInfo.CurrentCulture.TextInfo.ListSeparator
 
-        ' Open file to write 
-        Dim objWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath + "\Export.csv", True)
-        ' The file is opened for appending, so every export adds another header line before its
-        ' rows.
-        objWriter.WriteLine("Name" + sChar + "Vorname" + sChar + "Disziplin" + sChar + "ScheibenID" + sChar + "Zeit" + sChar + "Stand" + sChar + "Center" + sChar + "Best" + sChar + "All")
+            ' Open file to write 
+            Using objWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath + "\Export.csv", True)
+                ' The file is opened for appending, so every export adds another header line before its
+                ' rows.
+                objWriter.WriteLine("Name" + sChar + "Vorname" + sChar + "Disziplin" + sChar + "ScheibenID" + sChar + "Zeit" + sChar + "Stand" + sChar + "Center" + sChar + "Best" + sChar + "All")
 
-        ' Open scheiben to read
-        While dr_Scheiben.Read
-            Console.Write(dr_Scheiben(0).ToString() & "," & dr_Scheiben(1).ToString & "," & dr_Scheiben(2).ToString)
+                ' Open scheiben to read
+                While dr_Scheiben.Read
+                    Console.Write(dr_Scheiben(0).ToString() & "," & dr_Scheiben(1).ToString & "," & dr_Scheiben(2).ToString)
 
-            ScheibenID = dr_Scheiben(3).ToString
+                    ScheibenID = dr_Scheiben(3).ToString
 
-            Dim get_sql_tr = "SELECT x,y FROM Treffer WHERE ScheibenID =" & Str(ScheibenID) & " ORDER BY Zeitstempel DESC LIMIT @AnzSchuss;"
+                    Dim get_sql_tr = "SELECT x,y FROM Treffer WHERE ScheibenID =" & Str(ScheibenID) & " ORDER BY Zeitstempel DESC LIMIT @AnzSchuss;"
 
-            cmd_Treffer.CommandText = get_sql_tr
-            ' The command is reused for every target. Without clearing, @AnzSchuss would be added
-            ' a second time on the second row.
-            cmd_Treffer.Parameters.Clear()
-            cmd_Treffer.Parameters.AddWithValue("@AnzSchuss", CInt(Val(Anz_Schuss_txt.Text)))
-            ' The outer reader stays open on ssmdb2 while this inner query runs. A MySQL
-            ' connection can serve only one open reader at a time, so the hits are read over
-            ' ssmdb2_2.
-            cmd_Treffer.Connection = Hauptfenster.ssmdb2_2
+                    cmd_Treffer.CommandText = get_sql_tr
+                    ' The command is reused for every target. Without clearing, @AnzSchuss would be added
+                    ' a second time on the second row.
+                    cmd_Treffer.Parameters.Clear()
+                    cmd_Treffer.Parameters.AddWithValue("@AnzSchuss", CInt(Val(Anz_Schuss_txt.Text)))
+                    ' The outer reader stays open on ssmdb2 while this inner query runs. A MySQL
+                    ' connection can serve only one open reader at a time, so the hits are read over
+                    ' ssmdb2_2.
+                    cmd_Treffer.Connection = Hauptfenster.ssmdb2_2
 
-            da_Treffer.SelectCommand = cmd_Treffer
-            dr_Treffer = cmd_Treffer.ExecuteReader
+                    da_Treffer.SelectCommand = cmd_Treffer
+                    dr_Treffer = cmd_Treffer.ExecuteReader
 
-            ' Scores start from zero for each target. A target with no hits is still written with
-            ' 0, 0, 0.
-            Center = 0
-            Best = 0
-            All = 0
+                    ' Scores start from zero for each target. A target with no hits is still written with
+                    ' 0, 0, 0.
+                    Center = 0
+                    Best = 0
+                    All = 0
 
-            While dr_Treffer.Read
-                Hauptfenster.draw_shoot(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
-                Hauptfenster.get_center(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
-                ' Shootpoint is read right after each get_ call, so each sum takes the value left
-                ' by the call just before it. Keep each call and its sum together in this order.
-                Center = Center + Hauptfenster.Shootpoint
+                    While dr_Treffer.Read
+                        Hauptfenster.draw_shoot(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
+                        Hauptfenster.get_center(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
+                        ' Shootpoint is read right after each get_ call, so each sum takes the value left
+                        ' by the call just before it. Keep each call and its sum together in this order.
+                        Center = Center + Hauptfenster.Shootpoint
 
-                Hauptfenster.get_best(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
-                Best = Best + Hauptfenster.Shootpoint
+                        Hauptfenster.get_best(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
+                        Best = Best + Hauptfenster.Shootpoint
 
-                Hauptfenster.get_all(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
-                All = All + Hauptfenster.Shootpoint
-            End While
+                        Hauptfenster.get_all(dr_Treffer(0).ToString * drawfactor, dr_Treffer(1).ToString * drawfactor)
+                        All = All + Hauptfenster.Shootpoint
+                    End While
 
-            objWriter.WriteLine(dr_Scheiben(0) + sChar + dr_Scheiben(1) + sChar + dr_Scheiben(2) + sChar + Format("0", CStr(dr_Scheiben(3))) + sChar + Format(dr_Scheiben(4), "yyyy-MM-dd HH:mm:ss") + sChar + Format("0", CStr(dr_Scheiben(5))) + sChar + Format("0", CStr(Center)) + sChar + Format("0", CStr(Best)) + sChar + Format("0", CStr(All)))
+                    objWriter.WriteLine(dr_Scheiben(0) + sChar + dr_Scheiben(1) + sChar + dr_Scheiben(2) + sChar + Format("0", CStr(dr_Scheiben(3))) + sChar + Format(dr_Scheiben(4), "yyyy-MM-dd HH:mm:ss") + sChar + Format("0", CStr(dr_Scheiben(5))) + sChar + Format("0", CStr(Center)) + sChar + Format("0", CStr(Best)) + sChar + Format("0", CStr(All)))
 
-            dr_Treffer.Close()
-        End While
-        dr_Scheiben.Close()
-        objWriter.Close()
+                    dr_Treffer.Close()
+                End While
+                dr_Scheiben.Close()
+            End Using
 
-        Hauptfenster.Bild.Refresh()
-        Hauptfenster.txt_Center.Text = ""
-        Hauptfenster.txt_Center_sum.Text = ""
-
-        Hauptfenster.ssmdb2.Close()
+            Hauptfenster.Bild.Refresh()
+            Hauptfenster.txt_Center.Text = ""
+            Hauptfenster.txt_Center_sum.Text = ""
+        Finally
+            If dr_Treffer IsNot Nothing Then dr_Treffer.Close()
+            Hauptfenster.ssmdb2.Close()
+        End Try
         MessageBox.Show("Export abgeschlossen. Datei Export.csv liegt im Programmverzeichnis")
     End Sub
 
@@ -170,12 +175,13 @@ Public Class Export
         dr_Schuss = cmd_Schuss.ExecuteReader
 
 
-        dr_Schuss.Read()
-
-        ' Converting through the short date string drops the time, so the range starts at midnight
-        ' of the newest day.
-        DateTimeStart.Value = FormatDateTime(CDate(dr_Schuss(0)), DateFormat.ShortDate)
-        DateTimeEnd.Value = DateAdd("n", 59, DateAdd("h", 23, FormatDateTime(CDate(dr_Schuss(0)), DateFormat.ShortDate)))
+        ' With no target in the database there is no row, and the period stays as it is.
+        If dr_Schuss.Read() Then
+            ' Converting through the short date string drops the time, so the range starts at midnight
+            ' of the newest day.
+            DateTimeStart.Value = FormatDateTime(CDate(dr_Schuss(0)), DateFormat.ShortDate)
+            DateTimeEnd.Value = DateAdd("n", 59, DateAdd("h", 23, FormatDateTime(CDate(dr_Schuss(0)), DateFormat.ShortDate)))
+        End If
         Hauptfenster.ssmdb2.Close()
 
     End Sub

@@ -29,6 +29,28 @@ Public Class ExportTests
     End Sub
 
     <Fact>
+    Public Sub LastDayOfAnEmptyDatabaseKeepsThePeriod()
+        Sql("DELETE FROM Treffer")
+        Sql("DELETE FROM Scheiben")
+        Dim x = ExportWindow()
+        x.Last_day_Radio.Checked = True
+        Assert.Equal({Date.Today, Date.Today.AddMinutes(23 * 60 + 59)}, {x.DateTimeStart.Value, x.DateTimeEnd.Value})
+        Assert.Equal(Data.ConnectionState.Closed, Fun_Shoot.My.MyProject.Forms.Hauptfenster.ssmdb2.State)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedExportLeavesTheDatabaseFreeForTheNext()
+        ' Export.csv cannot be written while a folder of that name stands in its place.
+        Directory.CreateDirectory("Export.csv")
+        Dim x = ExportWindow()
+        Assert.ThrowsAny(Of Exception)(Sub() x.ButtExport.PerformClick())
+        Directory.Delete("Export.csv")
+        Dim said = Answer(CType(Nothing, String))
+        x.ButtExport.PerformClick()
+        Assert.StartsWith("Export abgeschlossen", said.Single())
+    End Sub
+
+    <Fact>
     Public Sub FieldsStayWithinTheirBounds()
         Dim x = ExportWindow()
         Dim fields = Function() {x.Max_Scheiben_txt.Text, x.Stand_von_txt.Text, x.Stand_bis_txt.Text, x.Anz_Schuss_txt.Text}
