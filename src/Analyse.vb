@@ -11,6 +11,8 @@ Public Class Analyse
     End Sub
 
     Private Sub B_Start_Click(sender As Object, e As EventArgs) Handles B_Start.Click
+        ' No second run starts while this one waits for points.
+        B_Start.Enabled = False
         ProgressBar1.Minimum = 0
         ProgressBar1.Maximum = 500
         Dim run As Integer
@@ -39,10 +41,12 @@ Public Class Analyse
             Dim colour As Color = Bmp.GetPixel(1, 1)
 
             ' The combo text sets the grid spacing: "2" samples every second pixel in both
-            ' directions.
-            For run = 0 To W_Bild.Width - 1 Step Val(TXT_Step.Text)
+            ' directions. Less than 1 would never move on, so it becomes 1.
+            If Val(TXT_Step.Text) < 1 Then TXT_Step.Text = "1"
+            ' Only the part of the box that the image covers is sampled.
+            For run = 0 To Math.Min(W_Bild.Width, Bmp.Width) - 1 Step Val(TXT_Step.Text)
 
-                For lauf = 0 To W_Bild.Height - 1 Step Val(TXT_Step.Text)
+                For lauf = 0 To Math.Min(W_Bild.Height, Bmp.Height) - 1 Step Val(TXT_Step.Text)
                     'Punktefarbe sammeln
                     colour = Bmp.GetPixel(run, lauf)
                     TXT_Color.Text = Color_cut(colour.Name)
@@ -77,8 +81,16 @@ Public Class Analyse
                 ' Progress follows the column; Maximum 500 matches the 500-pixel box width.
                 ProgressBar1.Value = run
                 System.Windows.Forms.Application.DoEvents()
+                ' A window closed meanwhile ends the run.
+                If IsDisposed Then Exit Sub
             Next
         End Using
+        Canvas.Dispose()
+        pen.Dispose()
+        pen2.Dispose()
+        brush.Dispose()
+        brush2.Dispose()
+        B_Start.Enabled = True
         MsgBox("Analyse abgeschlossen")
     End Sub
 

@@ -24,10 +24,10 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            ' InStr is 1-based, so 1 means the chosen path begins with the startup folder. In that
-            ' case only the bare file name is stored, e.g. "C:\App\ziel.png" with startup folder
-            ' "C:\App" becomes "ziel.png". A file anywhere else keeps its full path.
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            ' A file that lies in the startup folder itself is stored by its bare name, e.g.
+            ' "C:\App\ziel.png" with startup folder "C:\App" becomes "ziel.png". A file anywhere
+            ' else, a subfolder included, keeps its full path.
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "ABild1", Path.GetFileName(openFileDialog1.FileName))
                 ABild1.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -138,7 +138,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "ABild2", Path.GetFileName(openFileDialog1.FileName))
                 ABild2.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -168,7 +168,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "ABild3", Path.GetFileName(openFileDialog1.FileName))
                 ABild3.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -198,7 +198,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "ABild4", Path.GetFileName(openFileDialog1.FileName))
                 ABild4.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -228,7 +228,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "ABild5", Path.GetFileName(openFileDialog1.FileName))
                 ABild5.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -258,7 +258,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "ABild6", Path.GetFileName(openFileDialog1.FileName))
                 ABild6.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -289,7 +289,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "WBild1", Path.GetFileName(openFileDialog1.FileName))
                 WBild1.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -319,7 +319,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "WBild2", Path.GetFileName(openFileDialog1.FileName))
                 WBild2.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -349,7 +349,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "WBild3", Path.GetFileName(openFileDialog1.FileName))
                 WBild3.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -379,7 +379,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "WBild4", Path.GetFileName(openFileDialog1.FileName))
                 WBild4.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -409,7 +409,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "WBild5", Path.GetFileName(openFileDialog1.FileName))
                 WBild5.Text = Path.GetFileName(openFileDialog1.FileName)
             Else
@@ -439,7 +439,7 @@ Public Class Einstellungen
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            If InStr(openFileDialog1.FileName, Application.StartupPath) = 1 Then
+            If Path.GetDirectoryName(openFileDialog1.FileName) = Application.StartupPath Then
                 INI.WriteIni("Files", "WBild6", Path.GetFileName(openFileDialog1.FileName))
                 WBild6.Text = Path.GetFileName(openFileDialog1.FileName)
             Else

@@ -38,8 +38,15 @@ Public Class SettingsTests
             Dim h = Fun_Shoot.My.MyProject.Forms.Hauptfenster
             h.Filebox.SelectedIndex = 1
             Assert.Equal({300, 300}, {h.Bild.Image.Width, h.bgBild.Image.Width})
+            ' One in a subfolder of the program folder keeps its path too.
+            Directory.CreateDirectory("bilder")
+            File.Copy("anzeige.png", Path.Combine("bilder", "anzeige.png"))
+            Answer(Path.Combine(ProgramFolder, "bilder", "anzeige.png"))
+            s.FBA3.PerformClick()
+            Assert.Equal(Path.Combine(ProgramFolder, "bilder", "anzeige.png"), INI.ReadIni("Files", "ABild3"))
         Finally
             File.Delete(elsewhere)
+            If Directory.Exists("bilder") Then Directory.Delete("bilder", True)
         End Try
     End Sub
 
@@ -93,6 +100,18 @@ Public Class SettingsTests
         h.AnzSchuss.SelectedIndex = 2
         h.Einlesen.PerformClick()
         Assert.Equal("10+5+0", h.txt_Center.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AnalysisOfAPictureSmallerThanTheBox()
+        MakePicture("klein.png", Color.Lime, Color.Yellow, size:=100)
+        INI.WriteIni("Files", "WBild1", "klein.png")
+        SettingsWindow().KEB1.PerformClick()
+        Dim a = Fun_Shoot.My.MyProject.Forms.Analyse
+        a.TXT_Step.Text = "10"
+        Dim said = Answer("1", "2", Nothing)
+        a.B_Start.PerformClick()
+        Assert.Equal({"neue Farbe 00ff00 gefunden", "neue Farbe ffff00 gefunden", "Analyse abgeschlossen"}, said)
     End Sub
 
     <Fact>
