@@ -87,8 +87,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AFailedReadLeavesTheDatabaseFreeForTheNext()
         ' Row 1's scoring picture is smaller than the box, so the hit right of it cannot be scored; row 2's fits.
+        UseScoringPicture()
         MakePicture("klein.png", Color.Red, Color.Blue, size:=100)
-        MakePicture("score.png", Color.Red, Color.Blue, "ff0000=3" & vbLf & "0000ff=5")
         INI.WriteIni("Files", "WBild1", "klein.png")
         INI.WriteIni("Files", "ABild2", "blank.png")
         INI.WriteIni("Files", "WBild2", "score.png")
