@@ -36,7 +36,7 @@ Public Class Hauptfenster
         ssmdb2.Close()
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Hauptfenster_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         For i% = 1 To 150
             Standauswahl.Items.Add("Stand" & Str(i%))
         Next
@@ -111,7 +111,6 @@ Public Class Hauptfenster
         Dim c_x As Integer
         Dim c_y As Integer
         Dim tmp_color As String
-        Dim tmp_index As Integer
 
         Dim tmp_val_max As Integer = 0
 
@@ -146,7 +145,6 @@ Public Class Hauptfenster
                             colorHash(tmp_color) = BINI.ReadIni(iniFile, "Colors", tmp_color)
                         End If
                         If colorHash.ContainsKey(tmp_color) Then
-                            tmp_index = Val(colorHash(tmp_color).ToString)
                             ' Val returns 0 for a missing or non-numeric ini entry, so an unmapped
                             ' colour never raises the maximum.
                             If Val(colorHash(tmp_color).ToString) > tmp_val_max Then tmp_val_max = colorHash(tmp_color).ToString
@@ -271,7 +269,6 @@ Public Class Hauptfenster
         Using bgb As New Bitmap(bgBild.Image)
             Dim test_color As Color
             ' Only the single pixel under the hit centre decides the value in this mode.
-            test_color = bgb.GetPixel(c_x, c_y)
             test_color = bgb.GetPixel(c_x, c_y)
 
             color_val = Color_cut(test_color.Name)
