@@ -560,7 +560,7 @@ Public Class Einstellungen
     ''' <summary>
     ''' Same as KEB1_Click, for scoring image 3.
     ''' </summary>
-    Private Sub KEB3_Click_1(sender As Object, e As EventArgs) Handles KEB3.Click
+    Private Sub KEB3_Click(sender As Object, e As EventArgs) Handles KEB3.Click
         If WBild3.Text <> "" Then
             Dim NFN As String
             NFN = WBild3.Text & ".ini"
