@@ -108,7 +108,7 @@ Public Class Export
                         All = All + Hauptfenster.Shootpoint
                     End While
 
-                    objWriter.WriteLine(dr_Scheiben(0) + sChar + dr_Scheiben(1) + sChar + dr_Scheiben(2) + sChar + Format("0", CStr(dr_Scheiben(3))) + sChar + Format(dr_Scheiben(4), "yyyy-MM-dd HH:mm:ss") + sChar + Format("0", CStr(dr_Scheiben(5))) + sChar + Format("0", CStr(Center)) + sChar + Format("0", CStr(Best)) + sChar + Format("0", CStr(All)))
+                    objWriter.WriteLine(dr_Scheiben(0) + sChar + dr_Scheiben(1) + sChar + dr_Scheiben(2) + sChar + Format(dr_Scheiben(3), "0") + sChar + Format(dr_Scheiben(4), "yyyy-MM-dd HH:mm:ss") + sChar + Format(dr_Scheiben(5), "0") + sChar + Format(Center, "0") + sChar + Format(Best, "0") + sChar + Format(All, "0"))
 
                     dr_Treffer.Close()
                 End While
